@@ -1,0 +1,108 @@
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Drives the program's forms on one thread with a WinForms message loop, as the program runs:
+''' My.Forms keeps its default instances per thread, and DataReceived comes to the thread that
+''' pressed START.
+''' </summary>
+Module Driver
+    Private Context As SynchronizationContext
+    Public LogFile As String
+    Public Port As String
+
+    Public Sub OnUi(body As Action)
+        If Context Is Nothing Then
+            Dim ready As New ManualResetEvent(False)
+            Dim messageLoop As New Thread(Sub()
+                                              SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+                                              Context = SynchronizationContext.Current
+                                              ready.Set()
+                                              Application.Run()
+                                          End Sub)
+            messageLoop.IsBackground = True
+            messageLoop.Start()
+            ready.WaitOne()
+        End If
+        Dim failure As ExceptionDispatchInfo = Nothing
+        Context.Send(Sub(state)
+                         Try
+                             body()
+                         Catch ex As Exception
+                             failure = ExceptionDispatchInfo.Capture(ex)
+                         End Try
+                     End Sub, Nothing)
+        If failure IsNot Nothing Then failure.Throw()
+    End Sub
+
+    Public Sub WaitFor(condition As Func(Of Boolean))
+        Dim limit As Date = Date.Now.AddSeconds(10)
+        While Not condition()
+            If Date.Now > limit Then Throw New TimeoutException()
+            Application.DoEvents()
+            Thread.Sleep(10)
+        End While
+    End Sub
+
+    ''' <summary>
+    ''' Answers the modal dialogs that come next, one text each (Nothing types none), with their
+    ''' AcceptButton. The dialogs answered are added to the list returned.
+    ''' </summary>
+    Public Function Answer(ParamArray texts() As String) As List(Of Form)
+        Dim answered As New List(Of Form)
+        Dim timer As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler timer.Tick,
+            Sub()
+                Dim dialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso f.AcceptButton IsNot Nothing)
+                If dialog Is Nothing Then Return
+                timer.Stop()
+                answered.Add(dialog)
+                If texts(0) IsNot Nothing Then dialog.ActiveControl.Text = texts(0)
+                If texts.Length > 1 Then answered.AddRange(Answer(texts.Skip(1).ToArray()))
+                dialog.AcceptButton.PerformClick()
+            End Sub
+        timer.Start()
+        Return answered
+    End Function
+
+    Public Function NewFile(extension As String) As String
+        NewFile = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & extension)
+        File.WriteAllText(NewFile, "")
+    End Function
+
+    ''' <summary>
+    ''' The main window as the program makes it: the default instance, shown, with the log-file
+    ''' dialog of its Load answered with a new LogFile.
+    ''' </summary>
+    Public Function Main() As MMComm
+        Main = WindowsApp1.My.Forms.MMComm
+        If Not Main.Visible Then
+            LogFile = NewFile(".txt")
+            Answer(LogFile)
+            Main.Show()
+        End If
+    End Function
+
+    ''' <summary>
+    ''' START on a new file that stands for the port, as the analyser stand-in's FIFO does.
+    ''' </summary>
+    Public Function Connect() As MMComm
+        Connect = Main()
+        If Connect.MSComm1.IsOpen Then Return Connect
+        Port = NewFile(".port")
+        Connect.comboPort.Text = Port
+        Connect.btnStart.PerformClick()
+    End Function
+
+    ''' <summary>
+    ''' Sends a chunk on the port and waits until MMComm has handled it.
+    ''' </summary>
+    Public Sub Send(chunk As String)
+        Dim form As MMComm = Connect()
+        form.led1.BackColor = Color.Blue
+        File.AppendAllText(Port, chunk)
+        WaitFor(Function() form.led1.BackColor <> Color.Blue)
+    End Sub
+End Module

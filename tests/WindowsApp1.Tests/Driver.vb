@@ -47,7 +47,7 @@ Module Driver
     End Sub
 
     ''' <summary>
-    ''' Answers the modal dialogs that come next, one text each (Nothing types none), with their
+    ''' Answers the modal dialogs that come next, one text each ("" types none), with their
     ''' AcceptButton. The dialogs answered are added to the list returned.
     ''' </summary>
     Public Function Answer(ParamArray texts() As String) As List(Of Form)
@@ -59,7 +59,7 @@ Module Driver
                 If dialog Is Nothing Then Return
                 timer.Stop()
                 answered.Add(dialog)
-                If texts(0) IsNot Nothing Then dialog.ActiveControl.Text = texts(0)
+                If texts(0) <> "" Then dialog.ActiveControl.Text = texts(0)
                 If texts.Length > 1 Then answered.AddRange(Answer(texts.Skip(1).ToArray()))
                 dialog.AcceptButton.PerformClick()
             End Sub

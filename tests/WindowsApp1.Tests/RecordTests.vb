@@ -1,0 +1,96 @@
+Public Class RecordTests
+    ' 0.5 l/min at 25.0 C and 1010 mbar, O2 20.500 % against 20.950 %, CO2 0.450 % against 0.040 %.
+    Const Record As String = "12:34:56,1,00500,20500,20950,00450,00040,1010,250" & vbCrLf
+
+    <Fact>
+    Public Sub StartOpensThePortAndLightsTheLed()
+        OnUi(Sub()
+                 Dim form As MMComm = Connect()
+                 Assert.True(form.MSComm1.IsOpen)
+                 Assert.Equal(Color.Lime, form.ledMonitoring.BackColor)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StartWithoutAPortShowsTheErrorAndStaysClosed()
+        OnUi(Sub()
+                 Dim form As MMComm = Main()
+                 form.btnSTOP.PerformClick()
+                 form.comboPort.Text = ""
+                 Dim shown As List(Of Form) = Answer("")
+                 form.btnStart.PerformClick()
+                 Assert.False(form.MSComm1.IsOpen)
+                 Assert.Equal(Color.DarkRed, form.ledMonitoring.BackColor)
+                 Assert.Equal("MessageBoxForm", shown.Single().GetType().Name)
+                 Assert.Equal("The port '' does not exist.", shown.Single().GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(shown.Single()))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StopClosesThePortAndNoRecordIsTakenAfterIt()
+        OnUi(Sub()
+                 Dim form As MMComm = Connect()
+                 form.btnSTOP.PerformClick()
+                 Assert.False(form.MSComm1.IsOpen)
+                 Assert.Equal(Color.DarkRed, form.ledMonitoring.BackColor)
+                 form.tbxTime.Text = ""
+                 File.AppendAllText(Port, Record)
+                 Dim limit As Date = Date.Now.AddSeconds(1)
+                 WaitFor(Function() Date.Now > limit)
+                 Assert.Equal("", form.tbxTime.Text)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AChunkOf47CharactersIsNotParsed()
+        OnUi(Sub()
+                 Dim form As MMComm = Connect()
+                 Send(Record)
+                 Send(Record.Replace("12:34:56,1,", "23:45:01,2,").Substring(0, 47))
+                 Assert.Equal("12:34:56", form.tbxTime.Text)
+                 Assert.Equal("1", form.tbxCageID.Text)
+                 Assert.Equal(Color.Red, form.led1.BackColor)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CageZeroShowsNoWeightAndAFlatGreySegment()
+        OnUi(Sub()
+                 Dim form As MMComm = Connect()
+                 form.updnAveraging.Value = 2
+                 For count As Integer = 1 To 3
+                     Send(Record)
+                 Next
+                 form.btnClear.PerformClick()
+                 Send(Record.Replace(",1,", ",0,"))
+                 Assert.Equal("- - -", form.tbxWeight.Text)
+                 ' The sweep restarts at x = 0 and a record moves it 2 px, so the segment spans x = 2 to 4.
+                 Dim chart As Bitmap = form.Picture1.Image
+                 Dim greyRows As Func(Of Integer, IEnumerable(Of Integer)) =
+                     Function(x) Enumerable.Range(0, chart.Height).Where(Function(y) chart.GetPixel(x, y).A > 0 AndAlso chart.GetPixel(x, y).R = chart.GetPixel(x, y).B AndAlso Math.Abs(CInt(chart.GetPixel(x, y).R) - Color.DarkGray.R) < 3)
+                 Assert.NotEmpty(greyRows(3))
+                 Assert.Equal(greyRows(2), greyRows(4))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ARecordFillsTheBoxesAndText1AndEveryLogIntervalALogLine()
+        OnUi(Sub()
+                 Dim form As MMComm = Connect()
+                 form.updnLogInterval.Value = 5
+                 Dim before As Integer = File.ReadAllLines(form.sFile.FileName).Length
+                 For count As Integer = 1 To 5
+                     Send(Record)
+                 Next
+                 Assert.Equal({"12:34:56", "1", "0.500", "0.458", "20.500", "0.450", "1010", "25.0", CStr(form.Weight1)},
+                              {form.tbxTime.Text, form.tbxCageID.Text, form.tbxFlow.Text, form.tbxFlowSTP.Text, form.tbxO2.Text, form.tbxCO2.Text, form.tbxPressure.Text, form.tbxTemp.Text, form.tbxWeight.Text})
+                 ' By hand: STP flow 0.5 x 273.15 / 298.15 = 0.45807; VO2 = 0.45807 x 0.2095 - 0.45807 x 0.7901 / 0.7905 x 0.205.
+                 Assert.Contains("VO2 = 2.109 ml/m", form.Text1.Text)
+                 Assert.Contains("VCO2 = 1.877 ml/m", form.Text1.Text)
+                 Assert.Contains("RER = ", form.Text1.Text)
+                 Dim lines() As String = File.ReadAllLines(form.sFile.FileName)
+                 Assert.Equal(before + 1, lines.Length)
+                 Assert.Equal(13, lines.Last().Split(","c).Length)
+             End Sub)
+    End Sub
+End Class

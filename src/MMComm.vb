@@ -914,7 +914,8 @@ Public Class MMComm
     End Sub
 
     Private Sub CloseLogFileToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CloseLogFileToolStripMenuItem.Click
-
+        sFile.FileName = ""
+        lblLogFileStrip.Text = "Log File:"
     End Sub
 
     ''' <summary>

@@ -59,12 +59,24 @@ Module Driver
                 If dialog Is Nothing Then Return
                 timer.Stop()
                 answered.Add(dialog)
-                If texts(0) <> "" Then dialog.ActiveControl.Text = texts(0)
+                If texts(0) <> "" Then Entry(dialog).Text = texts(0)
                 If texts.Length > 1 Then answered.AddRange(Answer(texts.Skip(1).ToArray()))
                 dialog.AcceptButton.PerformClick()
             End Sub
         timer.Start()
         Return answered
+    End Function
+
+    ''' <summary>
+    ''' The box a dialog takes its text in: a text box, or a combo box that can be typed in.
+    ''' </summary>
+    Private Function Entry(parent As Control) As Control
+        For Each child As Control In parent.Controls
+            If TypeOf child Is TextBox OrElse (TypeOf child Is ComboBox AndAlso CType(child, ComboBox).DropDownStyle = ComboBoxStyle.DropDown) Then Return child
+            Entry = Entry(child)
+            If Entry IsNot Nothing Then Return Entry
+        Next
+        Return Nothing
     End Function
 
     Public Function NewFile(extension As String) As String

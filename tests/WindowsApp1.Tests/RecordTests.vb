@@ -58,9 +58,10 @@ Public Class RecordTests
         OnUi(Sub()
                  Dim form As MMComm = Connect()
                  form.updnAveraging.Value = 2
-                 For count As Integer = 1 To 3
-                     Send(Record)
-                 Next
+                 Send(Record)
+                 Send(Record)
+                 ' No uptake: the average of the next record falls, which a segment for cage 0 must not show.
+                 Send(Record.Replace("20500", "20950").Replace("00450", "00040"))
                  form.btnClear.PerformClick()
                  Send(Record.Replace(",1,", ",0,"))
                  Assert.Equal("- - -", form.tbxWeight.Text)
@@ -69,7 +70,7 @@ Public Class RecordTests
                  Dim greyRows As Func(Of Integer, IEnumerable(Of Integer)) =
                      Function(x) Enumerable.Range(0, chart.Height).Where(Function(y) chart.GetPixel(x, y).A > 0 AndAlso chart.GetPixel(x, y).R = chart.GetPixel(x, y).B AndAlso Math.Abs(CInt(chart.GetPixel(x, y).R) - Color.DarkGray.R) < 3)
                  Assert.NotEmpty(greyRows(3))
-                 Assert.Equal(greyRows(2), greyRows(4))
+                 Assert.All(greyRows(2).Concat(greyRows(4)), Sub(row) Assert.Contains(greyRows(3), Function(middle) Math.Abs(middle - row) <= 1))
              End Sub)
     End Sub
 

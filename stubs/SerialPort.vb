@@ -53,8 +53,8 @@ Namespace Global.System.IO.Ports
                         Context.Send(Sub(state) If Stream Is input Then RaiseEvent DataReceived(Me, Nothing), Nothing)
                     End If
                 End While
-            Catch ex As ObjectDisposedException
-                ' Close disposed the file while it was being read.
+            Catch ex As Exception When Stream IsNot input
+                ' Close closed the file while it was being read.
             End Try
         End Sub
 

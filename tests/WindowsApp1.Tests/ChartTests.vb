@@ -1,6 +1,4 @@
 Public Class ChartTests
-    Const Record As String = "12:34:56,1,00500,20500,20950,00450,00040,1010,250" & vbCrLf
-
     Private Shared Function Pixels(form As MMComm, colour As Color, left As Integer, right As Integer, top As Integer, bottom As Integer) As List(Of Point)
         Dim chart As Bitmap = form.Picture1.Image
         Pixels = New List(Of Point)

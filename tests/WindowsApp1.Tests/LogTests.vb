@@ -23,7 +23,7 @@ Public Class LogTests
                  Assert.Equal("Log File:", form.lblLogFileStrip.Text)
                  form.updnLogInterval.Value = 5
                  For count As Integer = 1 To 5
-                     Send("12:34:56,1,00500,20500,20950,00450,00040,1010,250" & vbCrLf)
+                     Send(Record)
                  Next
                  Assert.Single(File.ReadAllLines(chosen))
              End Sub)

@@ -9,7 +9,7 @@ Public Class UnitsTests
                  Dim expected() As String = {"VO2 = 0.105 ml/g/min", "VO2 = 6.327 ml/g/hr", "VO2 = 105.443 ml/kg/min", "VO2 = 6326.561 ml/kg/hr", "VO2 = 6.327 liters/kg/hr"}
                  For index As Integer = 0 To 4
                      items(index).PerformClick()
-                     Send("12:34:56,1,00500,20500,20950,00450,00040,1010,250" & vbCrLf)
+                     Send(Record)
                      Assert.Equal(Enumerable.Range(0, 5).Select(Function(i) i = index), items.Select(Function(item) item.Checked))
                      Assert.Contains(expected(index), form.Text1.Text)
                  Next

@@ -100,15 +100,22 @@ Module Driver
     End Function
 
     ''' <summary>
-    ''' START on a new file that stands for the port, as the analyser stand-in's FIFO does.
+    ''' START on a new FIFO that stands for the port, as stubs/analyser makes it.
     ''' </summary>
     Public Function Connect() As MMComm
         Connect = Main()
         If Connect.MSComm1.IsOpen Then Return Connect
-        Port = NewFile(".port")
+        Port = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".port")
+        Process.Start("mkfifo", Port).WaitForExit()
         Connect.comboPort.Text = Port
         Connect.btnStart.PerformClick()
     End Function
+
+    Public Sub Write(chunk As String)
+        Using fifo As New FileStream(Port, FileMode.Open, FileAccess.ReadWrite)
+            fifo.Write(Text.Encoding.ASCII.GetBytes(chunk), 0, chunk.Length)
+        End Using
+    End Sub
 
     ''' <summary>
     ''' Sends a chunk on the port and waits until MMComm has handled it.
@@ -116,7 +123,7 @@ Module Driver
     Public Sub Send(chunk As String)
         Dim form As MMComm = Connect()
         form.led1.BackColor = Color.Blue
-        File.AppendAllText(Port, chunk)
+        Write(chunk)
         WaitFor(Function() form.led1.BackColor <> Color.Blue)
     End Sub
 End Module

@@ -31,7 +31,7 @@ Public Class RecordTests
                  Assert.False(form.MSComm1.IsOpen)
                  Assert.Equal(Color.DarkRed, form.ledMonitoring.BackColor)
                  form.tbxTime.Text = ""
-                 File.AppendAllText(Port, Record)
+                 Write(Record)
                  Dim limit As Date = Date.Now.AddSeconds(1)
                  WaitFor(Function() Date.Now > limit)
                  Assert.Equal("", form.tbxTime.Text)

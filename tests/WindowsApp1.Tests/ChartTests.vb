@@ -28,7 +28,7 @@ Public Class ChartTests
         OnUi(Sub()
                  Dim form As MMComm = Connect()
                  form.updnAveraging.Value = 3
-                 Send(Record.Replace("20500", "20950").Replace("00450", "00040"))
+                 Send(NoUptake)
                  For count As Integer = 1 To 4
                      Send(Record)
                  Next

@@ -14,6 +14,8 @@ Module Driver
     Public Port As String
     ' Cage 1: 0.5 l/min at 25.0 C and 1010 mbar, O2 20.500 % against 20.950 %, CO2 0.450 % against 0.040 %.
     Public Const Record As String = "12:34:56,1,00500,20500,20950,00450,00040,1010,250" & vbCrLf
+    ' The same cage without uptake: O2 and CO2 equal their references.
+    Public Const NoUptake As String = "12:34:56,1,00500,20950,20950,00040,00040,1010,250" & vbCrLf
 
     Public Sub OnUi(body As Action)
         If Context Is Nothing Then

@@ -58,7 +58,7 @@ Public Class RecordTests
                  Send(Record)
                  Send(Record)
                  ' No uptake: the average of the next record falls, which a segment for cage 0 must not show.
-                 Send(Record.Replace("20500", "20950").Replace("00450", "00040"))
+                 Send(NoUptake)
                  form.btnClear.PerformClick()
                  Send(Record.Replace(",1,", ",0,"))
                  Assert.Equal("- - -", form.tbxWeight.Text)

@@ -516,6 +516,8 @@ Public Class MMComm
     End Sub
 
     Private Sub AddCommentToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AddCommentToolStripMenuItem.Click
+        On Error Resume Next
+
         Dim DialogTitle As String
         Dim DialogMessage As String
         Dim sngAngleInput As Object

@@ -25,6 +25,8 @@ Public Class LogTests
                  For count As Integer = 1 To 5
                      Send(Record)
                  Next
+                 Answer("after the close")
+                 form.AddCommentToolStripMenuItem.PerformClick()
                  Assert.Single(File.ReadAllLines(chosen))
              End Sub)
     End Sub

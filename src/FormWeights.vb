@@ -45,7 +45,7 @@ Public Class FormWeights
         ' From here on, any error is skipped and execution goes on with the next statement, so the
         ' form still hides when the file cannot be written.
         On Error Resume Next
-        sFile.FileName = "Save as..."
+        sFile.Title = "Save as..."
         sFile.Filter = "(*cfg) | *.cfg"
         sFile.CreatePrompt = True
         sFile.OverwritePrompt = True
@@ -80,7 +80,7 @@ Public Class FormWeights
     Private Sub btnWeightsLoad_Click(sender As Object, e As EventArgs) Handles btnWeightsLoad.Click
         ' Errors are skipped here too. A line with fewer than sixteen fields leaves each weight
         ' with a missing field at its previous value. A value outside 15 to 3000 leaves that
-        ' spinner unchanged.
+        ' spinner and its weight unchanged.
         On Error Resume Next
         Dim full, shortfn As String
 
@@ -91,33 +91,36 @@ Public Class FormWeights
         If (ofd.ShowDialog = System.Windows.Forms.DialogResult.OK) Then
             full = ofd.FileName
             Dim inFile As New System.IO.StreamReader(full, True)
+            ' A file that cannot be opened is skipped.
+            If inFile Is Nothing Then Exit Sub
 
             ' Every line overwrites all sixteen weights, so the last line of the file wins.
             Do While inFile.Peek <> -1
                 Dim line As String = inFile.ReadLine()
                 Dim pieces() As String = line.Split(",")
 
-                ' Val reads only the leading number, so "250g" gives 250 and text with no leading
-                ' number gives 0.
-                MMComm.Weight1 = Val(pieces(0))
-                MMComm.Weight2 = Val(pieces(1))
-                MMComm.Weight3 = Val(pieces(2))
-                MMComm.Weight4 = Val(pieces(3))
-                MMComm.Weight5 = Val(pieces(4))
-                MMComm.Weight6 = Val(pieces(5))
-                MMComm.Weight7 = Val(pieces(6))
-                MMComm.Weight8 = Val(pieces(7))
-                MMComm.Weight9 = Val(pieces(8))
-                MMComm.Weight10 = Val(pieces(9))
-                MMComm.Weight11 = Val(pieces(10))
-                MMComm.Weight12 = Val(pieces(11))
-                MMComm.Weight13 = Val(pieces(12))
-                MMComm.Weight14 = Val(pieces(13))
-                MMComm.Weight15 = Val(pieces(14))
-                MMComm.Weight16 = Val(pieces(15))
+                ' MMComm keeps what the spinners hold, so a value that a spinner refuses changes no
+                ' weight.
+                MMComm.Weight1 = updnWeight1.Value
+                MMComm.Weight2 = updnWeight2.Value
+                MMComm.Weight3 = updnWeight3.Value
+                MMComm.Weight4 = updnWeight4.Value
+                MMComm.Weight5 = updnWeight5.Value
+                MMComm.Weight6 = updnWeight6.Value
+                MMComm.Weight7 = updnWeight7.Value
+                MMComm.Weight8 = updnWeight8.Value
+                MMComm.Weight9 = updnWeight9.Value
+                MMComm.Weight10 = updnWeight10.Value
+                MMComm.Weight11 = updnWeight11.Value
+                MMComm.Weight12 = updnWeight12.Value
+                MMComm.Weight13 = updnWeight13.Value
+                MMComm.Weight14 = updnWeight14.Value
+                MMComm.Weight15 = updnWeight15.Value
+                MMComm.Weight16 = updnWeight16.Value
 
-                ' Setting Value raises ValueChanged only when the value differs, and that handler
-                ' writes the same weight to MMComm again.
+                ' Val reads only the leading number, so "250g" gives 250 and text with no leading
+                ' number gives 0, which the spinner refuses. Setting Value raises ValueChanged only
+                ' when the value differs, and that handler writes the new weight to MMComm.
                 updnWeight1.Value = Val(pieces(0))
                 updnWeight2.Value = Val(pieces(1))
                 updnWeight3.Value = Val(pieces(2))

@@ -62,9 +62,6 @@ Public Class MMComm
                                    e As EventArgs) Handles MyBase.Load
         Dim idx As Integer = 0
 
-        ' DataReceived runs on a thread-pool thread and writes to controls directly. This stops
-        ' those writes from raising cross-thread exceptions.
-        System.Windows.Forms.Control.CheckForIllegalCrossThreadCalls = False
         EnableDoubleBuffering()
 
         ' Lets Ctrl+Space reach MMComm_KeyDown even when a child control has focus.
@@ -170,15 +167,15 @@ Public Class MMComm
         On Error Resume Next
 
         Dim cycletext As String
-        Dim xGrid As Integer
+        Dim xGrid As Single
         Dim DualPen As Pen
         Dim DeltaPen As Pen
         Dim Pen1 As Pen
         Dim Pen2 As Pen
         Dim Pen3 As Pen
 
-        ' The Integer result rounds. Example: 1020 / 600 = 1.7 becomes 2 px per record, so a sweep
-        ' wraps after 510 records rather than 600.
+        ' Example: 1020 / 600 = 1.7 px per record, so a sweep spans the 600 records of the grid's
+        ' ten minutes.
         xGrid = Picture1.Width / TimeFS
         DeltaPen = New Pen(Color.DarkGray, 3)
         Pen1 = New Pen(Color.Green, 1)
@@ -383,9 +380,17 @@ Public Class MMComm
 
 
         g.Dispose()     ' memory management.  Bitmap will get set to HUGE size..
+        drawFont.Dispose()
+        DeltaPen.Dispose()
+        Pen1.Dispose()
+        DualPen.Dispose()
+        Pen2.Dispose()
+        Pen3.Dispose()
 
         ' Draw buffer to picturebox
+        Dim previous As Image = Picture1.Image
         Picture1.Image = c
+        previous.Dispose()
 
         oldy1 = yVal1
 
@@ -443,6 +448,7 @@ Public Class MMComm
             downcnttext = downcnt
             g.DrawString(downcnttext, drawFont, Brushes.Black, recs * cnt - 20 + recs, 0)
         Next
+        Dim previous As Image = Picture1.Image
         Try
             g.Dispose()
             ' The picture box gets a clone, separate from Bmp1.
@@ -450,6 +456,10 @@ Public Class MMComm
         Catch ex As Exception
             MessageBox.Show(ex.Message())
         End Try
+        If previous IsNot Picture1.Image And previous IsNot Nothing Then previous.Dispose()
+        Bmp1.Dispose()
+        GridPen.Dispose()
+        drawFont.Dispose()
         ' A fresh grid has no labels, so all four RER and delta columns must be written again.
         flgRER1 = True
         flgRER2 = True
@@ -595,25 +605,34 @@ Public Class MMComm
     End Sub
 
     Private Sub MSComm1_DataReceived(sender As Object, e As SerialDataReceivedEventArgs) Handles MSComm1.DataReceived
-        ' With Resume Next, a record with fewer than nine fields or a short time field skips only
-        ' the failing statements. The variables they would set keep their old values.
         On Error Resume Next
+
+        ' The port raises this on a thread-pool thread. Each event is handed to the form's thread,
+        ' so the fields, the chart and the controls are changed by one thread only.
+        If InvokeRequired Then
+            BeginInvoke(New SerialDataReceivedEventHandler(AddressOf MSComm1_DataReceived), sender, e)
+            Exit Sub
+        End If
 
         Dim arrData() As String
 
         led1.BackColor = Color.Red
         delay(50)
-        ' Each read is treated as one whole record. ReadExisting returns only what has arrived so
-        ' far. The 50 ms wait above runs first, so bytes arriving during it are included.
-        comBuffer = MSComm1.ReadExisting
-        length = comBuffer.Length
-        nCounter = nCounter + 1
+        ' Reads are joined, and each record is taken up to its line end, so a record split across
+        ' reads is parsed whole. The 50 ms wait above runs first, so bytes arriving during it are
+        ' included. Without a line end the record waits for the next read.
+        comBuffer &= MSComm1.ReadExisting
+        If Not comBuffer.Contains(vbLf) Then Exit Sub
+        length = comBuffer.IndexOf(vbLf)
+        sData = comBuffer.Substring(0, length)
+        comBuffer = comBuffer.Substring(length + 1)
+        arrData = sData.Split(",")
 
-        ' Only chunks longer than 47 characters are parsed. Shorter ones still run Calculate, the
-        ' text box, logging and the plot with the previous values.
-        If length > 47 Then
+        ' Only records longer than 47 characters, with nine fields and a time field HH:MM:SS, are
+        ' parsed. Others are not calculated, logged or drawn.
+        If length > 47 And UBound(arrData) >= 8 And arrData(0) Like "##?##?##*" Then
+            nCounter = nCounter + 1
 
-            arrData = comBuffer.Split(",")
             sData = ""
             ' The time field must hold two-digit hours, minutes and seconds at offsets 0, 3 and 6.
             nHours = Val(arrData(0).Substring(0, 2))
@@ -702,34 +721,36 @@ Public Class MMComm
             End Select
 
             led1.BackColor = Control.DefaultBackColor
+
+            Calculate()
+            UpdateTextBox()
+
+            ' nCounter counts parsed records, so the interval is in records. The time written is the
+            ' PC clock, not the analyser's time.
+            If (nCounter Mod nLogInterval) = 0 Then
+
+                Dim strTime As String = Date.Now.ToString("HH:mm:ss")
+                Using LogFile As StreamWriter = File.AppendText(sFile.FileName)
+                    ' Column order must match the header written in
+                    ' OpenLogFileToolStripMenuItem_Click. Averages are ×1000 as on screen.
+                    LogFile.Write(strTime + "," + Format((nCageID), "00") + "," +
+                              Format((nFlow), "0.000") + "," +
+                              Format((nO2), "00.000") + "," +
+                              Format((nO2amb), "00.000") + "," +
+                              Format((nCO2), "0.000") + "," +
+                              Format((nCO2amb), "0.000") + "," +
+                              Format((nPres), "0000") + "," +
+                              Format((nTempC), "00.0") + "," +
+                              Format((nMAVO2 * 1000), "###0.000") + "," +
+                              Format((nMAVCO2 * 1000), "###0.000") + "," +
+                              Format((nRER), "0.000") + "," +
+                              Format((nHeat), "###0.000") + vbNewLine)
+                End Using
+            End If
+            UpdatePlot()
         End If
-
-        Calculate()
-        UpdateTextBox()
-
-        ' nCounter counts every DataReceived event, including unparsed chunks, so the interval is
-        ' in events and not in records. The time written is the PC clock, not the analyser's time.
-        If (nCounter Mod nLogInterval) = 0 Then
-
-            Dim strTime As String = Date.Now.ToString("HH:mm:ss")
-            Using LogFile As StreamWriter = File.AppendText(sFile.FileName)
-                ' Column order must match the header written in
-                ' OpenLogFileToolStripMenuItem_Click. Averages are ×1000 as on screen.
-                LogFile.Write(strTime + "," + Format((nCageID), "00") + "," +
-                          Format((nFlow), "0.000") + "," +
-                          Format((nO2), "00.000") + "," +
-                          Format((nO2amb), "00.000") + "," +
-                          Format((nCO2), "0.000") + "," +
-                          Format((nCO2amb), "0.000") + "," +
-                          Format((nPres), "0000") + "," +
-                          Format((nTempC), "00.0") + "," +
-                          Format((nMAVO2 * 1000), "###0.000") + "," +
-                          Format((nMAVCO2 * 1000), "###0.000") + "," +
-                          Format((nRER), "0.000") + "," +
-                          Format((nHeat), "###0.000") + vbNewLine)
-            End Using
-        End If
-        UpdatePlot()
+        ' A further record that came in the same read is taken at once.
+        If comBuffer.Contains(vbLf) Then MSComm1_DataReceived(sender, e)
     End Sub
 
     ''' <summary>
@@ -821,7 +842,7 @@ Public Class MMComm
             nHeatStandard = nCV * nVO2
             ' Per-kg, per-hour figure with weight in grams. Example: 4.911 × (0.00211 / 0.025) ×
             ' 60 ≈ 24.8 for a 25 g animal.
-            nHeat = nCV * ((nVO2 / 1000) / (nWeight / 1000)) * 60
+            nHeat = nCV * (nVO2 / (nWeight / 1000)) * 60
         End If
 
     End Sub
@@ -839,7 +860,7 @@ Public Class MMComm
         Text1.Text = Text1.Text & "VO2 = " & Format((nVO2 * 1000), "0.000") & " ml/m" & vbCr
         Text1.Text = Text1.Text & "VCO2 = " & Format((nVCO2 * 1000), "0.000") & " ml/m" & vbCr
         Text1.Text = Text1.Text & "RER = " & Format((nRER), "0.000") & vbCr
-        Text1.Text = Text1.Text & "HEAT = " & Format((nHeat), "##0.000#") & " kcal/min" & vbCr
+        Text1.Text = Text1.Text & "HEAT = " & Format((nHeatStandard), "##0.000#") & " kcal/min" & vbCr
         Text1.Text = Text1.Text & vbCrLf & "Moving Average values:" & vbCr
         Text1.Text = Text1.Text & "AvgVO2 = " & Format((nMAVO2 * 1000), "0.000") & " ml/m" & vbCr
         Text1.Text = Text1.Text & "AvgVCO2 = " & Format((nMAVCO2 * 1000), "0.000") & " ml/m" & vbCr
@@ -863,7 +884,7 @@ Public Class MMComm
         End Select
 
 
-        Text1.Text = Text1.Text & "HEAT = " & Format((nHeatStandard), "##0.000#") & " kcal/kg/hr" & vbCr
+        Text1.Text = Text1.Text & "HEAT = " & Format((nHeat), "##0.000#") & " kcal/kg/hr" & vbCr
     End Sub
 
     Private Sub btnStart_Click(sender As Object, e As EventArgs) Handles btnStart.Click
@@ -900,12 +921,12 @@ Public Class MMComm
     Private Sub OpenLogFileToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenLogFileToolStripMenuItem.Click
         On Error Resume Next
 
-        sFile.FileName = "Save as..."
+        sFile.Title = "Save as..."
         sFile.Filter = "(*txt) | *.txt"
         sFile.CreatePrompt = True
-        ' The dialog result is not checked, so the lines below run whether or not a file was
-        ' chosen. OverwritePrompt is off, so an existing file is appended to.
-        sFile.ShowDialog()
+        ' Cancel leaves the log as it was. OverwritePrompt is off, so an existing file is appended
+        ' to.
+        If sFile.ShowDialog() <> DialogResult.OK Then Exit Sub
         Using LogFile As StreamWriter = File.AppendText(sFile.FileName)
             LogFile.Write("Time,Cage,Flow,O2,O2Ref,CO2,CO2Ref,Pressure,Temp,Avg VO2,Avg VCO2,RER,Heat" & vbCrLf)
         End Using
@@ -921,8 +942,8 @@ Public Class MMComm
     End Sub
 
     ''' <summary>
-    ''' Busy-waits with DoEvents until msTimer ticks. Click, key and paint handlers can run inside
-    ''' this call.
+    ''' Busy-waits with DoEvents until msTimer ticks, or until the form is closed, which stops
+    ''' msTimer. Click, key and paint handlers can run inside this call.
     ''' </summary>
     Public Sub delay(ByVal msdelay As Long)
         ' Interval is Integer and must be at least 1.
@@ -930,7 +951,7 @@ Public Class MMComm
         msTimer.Start()
         End_milliseconds = False
 
-        While (End_milliseconds = False And killTimer = False)
+        While (End_milliseconds = False And killTimer = False And Not IsDisposed)
             Application.DoEvents() 'Force other things to run while we wait
         End While
         msTimer.Enabled = False

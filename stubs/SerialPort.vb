@@ -1,7 +1,7 @@
 ' Stand-in for System.IO.Ports.SerialPort, compiled in only where the build is not on Windows.
 ' Mono's SerialPort never raises DataReceived and cannot open a pseudo-terminal, so this one
 ' reads the file that PortName names (a FIFO that stubs/analyser writes) and raises
-' DataReceived on the thread that called Open, where MMComm.delay's timer ticks.
+' DataReceived on its reading thread, as the port raises it on a thread of its own.
 Imports System.ComponentModel
 Imports System.Threading
 
@@ -13,7 +13,6 @@ Namespace Global.System.IO.Ports
 
         Public Property PortName As String
         Private Stream As FileStream
-        Private Context As SynchronizationContext
         Private Kept As String = ""
 
         Public Sub New(container As IContainer)
@@ -30,7 +29,6 @@ Namespace Global.System.IO.Ports
             If Not File.Exists(PortName) Then
                 Throw New IOException("The port '" & PortName & "' does not exist.")
             End If
-            Context = SynchronizationContext.Current
             ' Read and write, so that opening a FIFO does not wait for the analyser.
             Stream = New FileStream(PortName, FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite)
             Dim reader As New Thread(AddressOf Read)
@@ -50,7 +48,7 @@ Namespace Global.System.IO.Ports
                         SyncLock Me
                             Kept &= Text.Encoding.ASCII.GetString(buffer, 0, count)
                         End SyncLock
-                        Context.Send(Sub(state) If Stream Is input Then RaiseEvent DataReceived(Me, Nothing), Nothing)
+                        RaiseEvent DataReceived(Me, Nothing)
                     End If
                 End While
             Catch ex As Exception When Stream IsNot input

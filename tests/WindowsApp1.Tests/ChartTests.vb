@@ -61,7 +61,7 @@ Public Class ChartTests
                  form.btnClear.PerformClick()
                  ' The first labels are written once the sweep passes a 25th of the width.
                  Dim width As Integer = form.Picture1.Width, bottom As Integer = form.Picture1.Height - 1
-                 For count As Integer = 0 To CInt(Math.Ceiling(width / 25 / CInt(width / 600)))
+                 For count As Integer = 0 To CInt(Math.Ceiling(width / 25 / (width / 600)))
                      Send(Record)
                  Next
                  Dim left As Integer = CInt(width / 22) + 3

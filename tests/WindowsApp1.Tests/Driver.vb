@@ -5,8 +5,8 @@ Imports System.Threading
 
 ''' <summary>
 ''' Drives the program's forms on one thread with a WinForms message loop, as the program runs:
-''' My.Forms keeps its default instances per thread, and DataReceived comes to the thread that
-''' pressed START.
+''' My.Forms keeps its default instances per thread, and MMComm hands DataReceived to its own
+''' thread.
 ''' </summary>
 Module Driver
     Private Context As SynchronizationContext

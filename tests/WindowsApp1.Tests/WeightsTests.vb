@@ -34,6 +34,19 @@ Public Class WeightsTests
                      Assert.Equal(100 + cage, form.GetType().GetField("Weight" & cage).GetValue(form))
                      Assert.Equal(100 + cage, Spinner(weights, cage).Value)
                  Next
+                 ' A blank, a word and a weight above 3000 are refused by their spinners, and their weights stay.
+                 File.WriteAllText(loaded, "201,,abc,5000" & vbCrLf)
+                 Answer(loaded)
+                 weights.btnWeightsLoad.PerformClick()
+                 Assert.Equal({201, 102, 103, 104, 105}, Enumerable.Range(1, 5).Select(Function(cage) CInt(form.GetType().GetField("Weight" & cage).GetValue(form))))
+                 Assert.Equal({201D, 102D, 103D, 104D, 105D}, Enumerable.Range(1, 5).Select(Function(cage) Spinner(weights, cage).Value))
+                 ' A file that cannot be opened changes nothing.
+                 File.WriteAllText(loaded, String.Join(",", Enumerable.Range(301, 16)) & vbCrLf)
+                 Using locked As New FileStream(loaded, FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+                     Answer(loaded)
+                     weights.btnWeightsLoad.PerformClick()
+                 End Using
+                 Assert.Equal(201, form.Weight1)
                  weights.btnWeightsCancel.PerformClick()
                  Assert.False(weights.Visible)
              End Sub)

@@ -82,15 +82,12 @@ Public Class FormWeights
         ' with a missing field at its previous value. A value outside 15 to 3000 leaves that
         ' spinner and its weight unchanged.
         On Error Resume Next
-        Dim full, shortfn As String
-
         Dim ofd As New OpenFileDialog
         ofd.Filter = "Config Files (*.cfg)|*.cfg"
         ofd.Title = "Load Config File"
 
         If (ofd.ShowDialog = System.Windows.Forms.DialogResult.OK) Then
-            full = ofd.FileName
-            Dim inFile As New System.IO.StreamReader(full, True)
+            Dim inFile As New System.IO.StreamReader(ofd.FileName, True)
             ' A file that cannot be opened is skipped.
             If inFile Is Nothing Then Exit Sub
 
@@ -141,7 +138,6 @@ Public Class FormWeights
             Loop
 
             inFile.Close()
-            shortfn = System.IO.Path.GetFileName(full)
         End If
 
 

@@ -108,22 +108,22 @@ Public Class MMComm
 
         '  setup weights form
         With FormWeights
-            .updnWeight1.Value = CInt(Weight1)
-            .updnWeight2.Value = CInt(Weight2)
-            .updnWeight3.Value = CInt(Weight3)
-            .updnWeight4.Value = CInt(Weight4)
-            .updnWeight5.Value = CInt(Weight5)
-            .updnWeight6.Value = CInt(Weight6)
-            .updnWeight7.Value = CInt(Weight7)
-            .updnWeight8.Value = CInt(Weight8)
-            .updnWeight9.Value = CInt(Weight9)
-            .updnWeight10.Value = CInt(Weight10)
-            .updnWeight11.Value = CInt(Weight11)
-            .updnWeight12.Value = CInt(Weight12)
-            .updnWeight13.Value = CInt(Weight13)
-            .updnWeight14.Value = CInt(Weight14)
-            .updnWeight15.Value = CInt(Weight15)
-            .updnWeight16.Value = CInt(Weight16)
+            .updnWeight1.Value = Weight1
+            .updnWeight2.Value = Weight2
+            .updnWeight3.Value = Weight3
+            .updnWeight4.Value = Weight4
+            .updnWeight5.Value = Weight5
+            .updnWeight6.Value = Weight6
+            .updnWeight7.Value = Weight7
+            .updnWeight8.Value = Weight8
+            .updnWeight9.Value = Weight9
+            .updnWeight10.Value = Weight10
+            .updnWeight11.Value = Weight11
+            .updnWeight12.Value = Weight12
+            .updnWeight13.Value = Weight13
+            .updnWeight14.Value = Weight14
+            .updnWeight15.Value = Weight15
+            .updnWeight16.Value = Weight16
         End With
 
         nUnits = 1
@@ -528,23 +528,13 @@ Public Class MMComm
     Private Sub AddCommentToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AddCommentToolStripMenuItem.Click
         On Error Resume Next
 
-        Dim DialogTitle As String
-        Dim DialogMessage As String
-        Dim sngAngleInput As Object
-
-
-        DialogTitle = String.Empty
-        DialogMessage = String.Empty
-        Dim DefAnswer As String = String.Empty
-        DialogMessage = "Please enter your comment below:"
-        DefAnswer = "Comment"
-        sngAngleInput = InputBox(DialogMessage, DialogTitle, DefAnswer)
+        Dim strComment As String = InputBox("Please enter your comment below:", String.Empty, "Comment")
         Dim strTime As String = Date.Now.ToString("HH:mm:ss")
         ' AppendText creates the file if it is missing. Cancel in the InputBox returns an empty
         ' string, so a line with only the time is still written. Commas in the comment add
         ' columns.
         Using LogFile As StreamWriter = File.AppendText(sFile.FileName)
-            LogFile.Write(strTime & "," & sngAngleInput & vbNewLine)
+            LogFile.Write(strTime & "," & strComment & vbNewLine)
         End Using
     End Sub
 
@@ -930,10 +920,7 @@ Public Class MMComm
         Using LogFile As StreamWriter = File.AppendText(sFile.FileName)
             LogFile.Write("Time,Cage,Flow,O2,O2Ref,CO2,CO2Ref,Pressure,Temp,Avg VO2,Avg VCO2,RER,Heat" & vbCrLf)
         End Using
-        Dim FileName As String
-
-        FileName = Path.GetFileName(sFile.FileName)
-        lblLogFileStrip.Text = "Configuration file:  " & FileName
+        lblLogFileStrip.Text = "Configuration file:  " & Path.GetFileName(sFile.FileName)
     End Sub
 
     Private Sub CloseLogFileToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CloseLogFileToolStripMenuItem.Click

@@ -25,22 +25,7 @@ Public Class FormWeights
     ''' cancelled.
     ''' </summary>
     Private Sub btnWeightsSave_Click(sender As Object, e As EventArgs) Handles btnWeightsSave.Click
-        MMComm.Weight1 = updnWeight1.Value
-        MMComm.Weight2 = updnWeight2.Value
-        MMComm.Weight3 = updnWeight3.Value
-        MMComm.Weight4 = updnWeight4.Value
-        MMComm.Weight5 = updnWeight5.Value
-        MMComm.Weight6 = updnWeight6.Value
-        MMComm.Weight7 = updnWeight7.Value
-        MMComm.Weight8 = updnWeight8.Value
-        MMComm.Weight9 = updnWeight9.Value
-        MMComm.Weight10 = updnWeight10.Value
-        MMComm.Weight11 = updnWeight11.Value
-        MMComm.Weight12 = updnWeight12.Value
-        MMComm.Weight13 = updnWeight13.Value
-        MMComm.Weight14 = updnWeight14.Value
-        MMComm.Weight15 = updnWeight15.Value
-        MMComm.Weight16 = updnWeight16.Value
+        CopyWeightsToMMComm()
 
         ' From here on, any error is skipped and execution goes on with the next statement, so the
         ' form still hides when the file cannot be written.
@@ -77,6 +62,28 @@ Public Class FormWeights
         Me.Hide()
     End Sub
 
+    ''' <summary>
+    ''' Sets each MMComm weight to what its spinner holds.
+    ''' </summary>
+    Private Sub CopyWeightsToMMComm()
+        MMComm.Weight1 = updnWeight1.Value
+        MMComm.Weight2 = updnWeight2.Value
+        MMComm.Weight3 = updnWeight3.Value
+        MMComm.Weight4 = updnWeight4.Value
+        MMComm.Weight5 = updnWeight5.Value
+        MMComm.Weight6 = updnWeight6.Value
+        MMComm.Weight7 = updnWeight7.Value
+        MMComm.Weight8 = updnWeight8.Value
+        MMComm.Weight9 = updnWeight9.Value
+        MMComm.Weight10 = updnWeight10.Value
+        MMComm.Weight11 = updnWeight11.Value
+        MMComm.Weight12 = updnWeight12.Value
+        MMComm.Weight13 = updnWeight13.Value
+        MMComm.Weight14 = updnWeight14.Value
+        MMComm.Weight15 = updnWeight15.Value
+        MMComm.Weight16 = updnWeight16.Value
+    End Sub
+
     Private Sub btnWeightsLoad_Click(sender As Object, e As EventArgs) Handles btnWeightsLoad.Click
         ' Errors are skipped here too. A line with fewer than sixteen fields leaves each weight
         ' with a missing field at its previous value. A value outside 15 to 3000 leaves that
@@ -98,22 +105,7 @@ Public Class FormWeights
 
                 ' MMComm keeps what the spinners hold, so a value that a spinner refuses changes no
                 ' weight.
-                MMComm.Weight1 = updnWeight1.Value
-                MMComm.Weight2 = updnWeight2.Value
-                MMComm.Weight3 = updnWeight3.Value
-                MMComm.Weight4 = updnWeight4.Value
-                MMComm.Weight5 = updnWeight5.Value
-                MMComm.Weight6 = updnWeight6.Value
-                MMComm.Weight7 = updnWeight7.Value
-                MMComm.Weight8 = updnWeight8.Value
-                MMComm.Weight9 = updnWeight9.Value
-                MMComm.Weight10 = updnWeight10.Value
-                MMComm.Weight11 = updnWeight11.Value
-                MMComm.Weight12 = updnWeight12.Value
-                MMComm.Weight13 = updnWeight13.Value
-                MMComm.Weight14 = updnWeight14.Value
-                MMComm.Weight15 = updnWeight15.Value
-                MMComm.Weight16 = updnWeight16.Value
+                CopyWeightsToMMComm()
 
                 ' Val reads only the leading number, so "250g" gives 250 and text with no leading
                 ' number gives 0, which the spinner refuses. Setting Value raises ValueChanged only
